@@ -202,6 +202,8 @@ Public Class Form1
                 End If
             Next
         Catch ex As Exception
+            ' No Windows framework folder to read: the running runtime's version is checked.
+            netVersion = Environment.Version.ToString(2)
         End Try
         '* Raise error if version is unacceptable.
         If Double.TryParse(netVersion, parsedVersion) Then
@@ -243,7 +245,7 @@ Public Class Form1
         online = True
         '* Check command line arguments.
         '* ==================================================
-        Dim CArgs As Microsoft.VisualBasic.ApplicationServices.ReadOnlyCommandLineArgumentsCollection
+        Dim CArgs As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
         CArgs = My.Application.CommandLineArgs
         ' A nonzero count is treated as True.
         If (CArgs.Count) Then
