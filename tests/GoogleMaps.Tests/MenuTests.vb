@@ -68,3 +68,24 @@ Public Class MenuTests
                         End Sub)
     End Sub
 End Class
+
+Public Class HelpTests
+
+    <Fact>
+    Public Sub ContentsOpensMapsHelpBesideTheProgramInTheHelpViewer()
+        Dim help As String = IO.Path.Combine(Ui.Folder, "MapsHelp.chm")
+        IO.File.SetLastWriteTime(help, New Date(2000, 1, 1))
+        ' The viewer that Mono's Help starts: here one that only touches the file it is given.
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "touch")
+        Ui.Run(Nothing, Sub()
+                            Dim form = Ui.NewForm1()
+                            Ui.Shown(form)
+                            form.ContentsToolStripMenuItem.PerformClick()
+                        End Sub)
+        Dim until As Date = Now.AddSeconds(10)
+        Do While IO.File.GetLastWriteTime(help).Year = 2000 AndAlso Now < until
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.NotEqual(2000, IO.File.GetLastWriteTime(help).Year)
+    End Sub
+End Class
