@@ -93,13 +93,13 @@ Public Module Ui
                 For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.DialogResult = DialogResult.None).ToArray()
                     Dim reply As String = replies(texts.Count)
                     Dim box As TextBox = dialog.Controls.OfType(Of TextBox)().FirstOrDefault()
-                    Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     If box IsNot Nothing Then
                         texts.Add(dialog.Controls.OfType(Of Label)().First().Text)
                         box.Text = reply
                         dialog.DialogResult = DialogResult.OK
                     Else
-                        texts.Add(message.GetValue(dialog))
+                        ' Mono's message box keeps its text in this field.
+                        texts.Add(dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog))
                         dialog.DialogResult = [Enum].Parse(GetType(DialogResult), reply)
                     End If
                 Next
