@@ -339,13 +339,14 @@ Public Class Form1
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '* Write file ASCII.
         Dim strLocation As String = path & "\Locations.txt"
-        ' Opening the writer overwrites Locations.txt, so with one combo entry or none the file
-        ' ends up empty.
-        Dim str As System.IO.StreamWriter = New System.IO.StreamWriter(strLocation)
+        Dim str As System.IO.StreamWriter = Nothing
         Dim strWrite As String = CStr(32) 'filler
 
-        If GC.StatusCombo.Items.Count > 1 Then
-            Try
+        Try
+            ' Opening the writer overwrites Locations.txt, so with one combo entry or none the file
+            ' ends up empty.
+            str = New System.IO.StreamWriter(strLocation)
+            If GC.StatusCombo.Items.Count > 1 Then
                 ' Entry 0 is never saved, and neither are entries whose text starts with "TMP" in
                 ' any case.
                 For i As Integer = 1 To GC.StatusCombo.Items.Count - 1
@@ -353,16 +354,18 @@ Public Class Form1
                         str.WriteLine(GC.StatusCombo.Items(i))
                     End If
                 Next
-            Catch ex As System.AccessViolationException
-                MessageBox.Show("File " & strLocation & " is ReadOnly.", "Map Marker", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Catch ex As Exception
-            Finally
+            Else
+                MessageBox.Show("File '" & strLocation & "' contains no valid data.", "Map Marker", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+        Catch ex As System.UnauthorizedAccessException
+            MessageBox.Show("File " & strLocation & " is ReadOnly.", "Map Marker", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Catch ex As Exception
+        Finally
+            If str IsNot Nothing Then
                 str.Flush()
                 str.Close()
-            End Try
-        Else
-            MessageBox.Show("File '" & strLocation & "' contains no valid data.", "Map Marker", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+            End If
+        End Try
 
         '* Delete cache files.
         If online Then

@@ -207,7 +207,7 @@ Public Class GoogleControl
         Dim textLine As String
         If File.Exists(path + "\Locations.txt") Then
             ' Opened for reading only. Closing the reader closes this stream too.
-            Dim fileStream As FileStream = New FileStream(path + "\Locations.txt", FileMode.Open)
+            Dim fileStream As FileStream = New FileStream(path + "\Locations.txt", FileMode.Open, FileAccess.Read)
             Dim reader As StreamReader = New StreamReader(fileStream)
             textLine = reader.ReadLine()     ' read line by line from Locations.txt
             While Not textLine Is Nothing

@@ -13,7 +13,7 @@ Public Class PlacesTests
     End Sub
 
     <Fact>
-    Public Sub ClosingWritesAllButTheFirstAndTmpEntriesAndEmptiesTheFileWithNone()
+    Public Sub ClosingWritesAllButTheFirstAndTmpEntriesAndEmptiesTheFileWithNoneOrWarnsWhenReadOnly()
         Dim file As String = Path.Combine(Ui.Folder, "Locations.txt")
         Ui.Run(String.Join(vbCrLf, "Alpha, 10.5N 20.5E,3", "tmp1, 1.5N 2.5E,3", "Zed, 3.5N 4.5E,3"),
                Sub() Ui.Shown(Ui.NewForm1()).FindForm().Close())
@@ -27,6 +27,21 @@ Public Class PlacesTests
                         End Sub)
         Assert.Equal({"File '" & Ui.Folder.TrimEnd("/"c) & "\Locations.txt' contains no valid data."}, asked)
         Assert.Equal("", IO.File.ReadAllText(file))
+        ' A read-only file is read at start and warned of at close. The tests run as root, who may
+        ' write a file whose mode forbids it, so the file is made immutable.
+        Ui.Run("Alpha, 10.5N 20.5E,3", Sub()
+                                           Process.Start("chattr", "+i " & file).WaitForExit()
+                                           Try
+                                               Dim form = Ui.NewForm1()
+                                               Ui.Shown(form)
+                                               asked = Ui.Answer("OK")
+                                               form.Close()
+                                           Finally
+                                               Process.Start("chattr", "-i " & file).WaitForExit()
+                                           End Try
+                                       End Sub)
+        Assert.Equal({"File " & Ui.Folder.TrimEnd("/"c) & "\Locations.txt is ReadOnly."}, asked)
+        Assert.Equal("Alpha, 10.5N 20.5E,3", IO.File.ReadAllText(file))
     End Sub
 
     <Fact>
