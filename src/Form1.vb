@@ -25,8 +25,8 @@ Public Class Form1
         ' With one entry or none, or when entry 1 fails GC.Confirmed, the fixed Hong Kong position
         ' below becomes the first marker.
         If GC.StatusCombo.Items.Count > 1 AndAlso GC.Confirmed(GC.StatusCombo.Items(1)) Then
-            For Each VULoc As String In GC.StatusCombo.Items
-                If VULoc.StartsWith("*") AndAlso GC.Confirmed(GC.StatusCombo.Items(num)) Then
+            For Each entry As String In GC.StatusCombo.Items
+                If entry.StartsWith("*") AndAlso GC.Confirmed(GC.StatusCombo.Items(num)) Then
                     '* Add last viewed, unless search
                     GC.MarkerList.Add(GC.Latitude.ToString() & _
                                 GC.Longitude.ToString, GC.Place)
@@ -51,9 +51,9 @@ Public Class Form1
         End If
     End Sub
 
-    '* Declare strNotifyIcon as primitive.NotifyIcon object.
+    '* Declare NotifyIcon1 as System.Windows.Forms.NotifyIcon object.
     '* ==================================================
-    Dim strNotifyIcon As System.Windows.Forms.NotifyIcon = New System.Windows.Forms.NotifyIcon()
+    Dim NotifyIcon1 As System.Windows.Forms.NotifyIcon = New System.Windows.Forms.NotifyIcon()
     Dim GC As GoogleControl
     Dim online As Boolean = False
     Dim DoneLoading As Boolean = False
@@ -187,18 +187,16 @@ Public Class Form1
         Dim netVersion As String = "1.0"
         Dim parsedVersion As Double
         Try
-            Dim path As String
+            Dim windowsDir As String
             Dim netDir() As String
-            ' This local path hides the form field inside the Try. The help path further down uses
-            ' the field.
-            path = Environment.GetEnvironmentVariable("windir", EnvironmentVariableTarget.Machine)
-            netDir = System.IO.Directory.GetDirectories(path & "\Microsoft.NET\Framework")
+            windowsDir = Environment.GetEnvironmentVariable("windir", EnvironmentVariableTarget.Machine)
+            netDir = System.IO.Directory.GetDirectories(windowsDir & "\Microsoft.NET\Framework")
             For Each netDirectory As String In netDir
                 'v2.*** format.
                 If netDirectory.Contains("k\v") Then
                     ' The three characters after "v" are taken, so "v2.0.50727" yields "2.0". The
                     ' last matching folder decides the result.
-                    netVersion = Mid(Replace(netDirectory, path & "\Microsoft.NET\Framework\v", ""), 1, 3)
+                    netVersion = Mid(Replace(netDirectory, windowsDir & "\Microsoft.NET\Framework\v", ""), 1, 3)
                 End If
             Next
         Catch ex As Exception
@@ -218,15 +216,15 @@ Public Class Form1
         Try
             '* This code pauses the application while we check the status of the connection.
             '* Load the ballon tip.
-            Dim UES As Bitmap = New Bitmap(My.Resources.yellowpin48)
-            Dim Hic As IntPtr = UES.GetHicon
+            Dim pinBitmap As Bitmap = New Bitmap(My.Resources.yellowpin48)
+            Dim Hic As IntPtr = pinBitmap.GetHicon
             Dim Ico As Icon = Icon.FromHandle(Hic)
-            strNotifyIcon.Icon = Ico
-            strNotifyIcon.BalloonTipIcon = System.Windows.Forms.ToolTipIcon.Info
-            strNotifyIcon.BalloonTipText = "Please wait. Checking internet connection ..."
-            strNotifyIcon.BalloonTipTitle = "Map Marker (Version " & version & ")"
-            strNotifyIcon.Visible = True
-            strNotifyIcon.ShowBalloonTip(5000)
+            NotifyIcon1.Icon = Ico
+            NotifyIcon1.BalloonTipIcon = System.Windows.Forms.ToolTipIcon.Info
+            NotifyIcon1.BalloonTipText = "Please wait. Checking internet connection ..."
+            NotifyIcon1.BalloonTipTitle = "Map Marker (Version " & version & ")"
+            NotifyIcon1.Visible = True
+            NotifyIcon1.ShowBalloonTip(5000)
             Me.Cursor = Cursors.WaitCursor
             'this should fail with exception if there is no connection
             Dim ip As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry("www.google.com")
@@ -240,7 +238,7 @@ Public Class Form1
             Me.Cursor = Cursors.Default
         End Try
         '* Clean up balloon tip.
-        strNotifyIcon.Visible = False
+        NotifyIcon1.Visible = False
         ' Set only after the lookup succeeds. It gates the cache clearing in FormClosing.
         online = True
         '* Check command line arguments.
@@ -339,19 +337,18 @@ Public Class Form1
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '* Write file ASCII.
         Dim strLocation As String = path & "\Locations.txt"
-        Dim str As System.IO.StreamWriter = Nothing
-        Dim strWrite As String = CStr(32) 'filler
+        Dim writer As System.IO.StreamWriter = Nothing
 
         Try
             ' Opening the writer overwrites Locations.txt, so with one combo entry or none the file
             ' ends up empty.
-            str = New System.IO.StreamWriter(strLocation)
+            writer = New System.IO.StreamWriter(strLocation)
             If GC.StatusCombo.Items.Count > 1 Then
                 ' Entry 0 is never saved, and neither are entries whose text starts with "TMP" in
                 ' any case.
                 For i As Integer = 1 To GC.StatusCombo.Items.Count - 1
                     If Not GC.StatusCombo.Items(i).ToString.ToUpper.StartsWith("TMP") Then
-                        str.WriteLine(GC.StatusCombo.Items(i))
+                        writer.WriteLine(GC.StatusCombo.Items(i))
                     End If
                 Next
             Else
@@ -361,26 +358,26 @@ Public Class Form1
             MessageBox.Show("File " & strLocation & " is ReadOnly.", "Map Marker", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Catch ex As Exception
         Finally
-            If str IsNot Nothing Then
-                str.Flush()
-                str.Close()
+            If writer IsNot Nothing Then
+                writer.Flush()
+                writer.Close()
             End If
         End Try
 
         '* Delete cache files.
         If online Then
             '* Set the BalloonTipText property equal to the text you want the balloon tip to display.
-            strNotifyIcon.BalloonTipText = "Please wait. Deleting temp files ..."
+            NotifyIcon1.BalloonTipText = "Please wait. Deleting temp files ..."
             '* The BalloonTipTitle is the text that is displayed in bold face just above the BalloonTipText
 
-            strNotifyIcon.BalloonTipTitle = "Map Marker"
+            NotifyIcon1.BalloonTipTitle = "Map Marker"
 
-            '* Make the strNotifyIcon visible.
-            strNotifyIcon.Visible = True
+            '* Make the NotifyIcon1 visible.
+            NotifyIcon1.Visible = True
 
 
             '* Show the ToolTip for 3 seconds without a mouse event.
-            strNotifyIcon.ShowBalloonTip(3000)
+            NotifyIcon1.ShowBalloonTip(3000)
             '* Clear temp files.
             Try
                 Dim oProcess As System.Diagnostics.Process
@@ -398,8 +395,8 @@ Public Class Form1
             End Try
             System.Threading.Thread.Sleep(1000)
         End If
-        '* Clean up strNotifyIcon.
-        strNotifyIcon.Dispose()
+        '* Clean up NotifyIcon1.
+        NotifyIcon1.Dispose()
     End Sub
 
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
