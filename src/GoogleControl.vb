@@ -462,9 +462,9 @@ Public Class GoogleControl
             If (m.Success()) Then
                 ' Latitude is capped at 85 and longitude at 180, so "99.5N" becomes 85. The sign
                 ' comes from S or W afterwards.
-                Dim dblX As Double = Math.Min(CType(m.Groups("Lat").Value, Double), CType("85.000", Double))
-                Dim dblY As Double = Math.Min(CType(m.Groups("Lon").Value, Double), CType("180.000", Double))
-                Dim dblIcon As String = m.Groups("Icon").Value
+                Dim dblX As Double = Math.Min(CType(m.Groups("Lat").Value, Double), 85.0)
+                Dim dblY As Double = Math.Min(CType(m.Groups("Lon").Value, Double), 180.0)
+                Dim iconValue As String = m.Groups("Icon").Value
                 Dim dirX As String = m.Groups("SN").Value.ToUpper()
                 Dim dirY As String = m.Groups("EW").Value.ToUpper()
                 Dim name As String = m.Groups("name").Value
@@ -479,14 +479,14 @@ Public Class GoogleControl
                 ' On success this overwrites Latitude, Longitude, Place, newIcon and newShadow,
                 ' and callers read those properties straight after, so even a validation-only call
                 ' moves the current location.
-                Latitude() = dblX
-                Longitude() = dblY
-                Place() = Replace(name, "*", "")
+                Latitude = dblX
+                Longitude = dblY
+                Place = Replace(name, "*", "")
                 ' "-5" gives icon 5 and shadow 5, while "5" gives icon 5 and shadow 0. A minus
                 ' sign means "use a shadow equal to the icon".
-                newIcon = CInt(dblIcon.Replace("-", ""))
-                If dblIcon.StartsWith("-") Then
-                    newShadow = CInt(dblIcon.Replace("-", ""))
+                newIcon = CInt(iconValue.Replace("-", ""))
+                If iconValue.StartsWith("-") Then
+                    newShadow = CInt(iconValue.Replace("-", ""))
                 Else
                     newShadow = 0
                 End If
@@ -526,13 +526,12 @@ Public Class GoogleControl
         ' plus coordinates locates an entry whatever icon it ends with.
         idx = StatusCombo.FindString(value)
         Dim re As Regex = New Regex("\s*-?([1-9]|1[0-6])$", RegexOptions.IgnoreCase)    ' test for a trailing icon number
-        Dim scope As Match = re.Match(value)
+        Dim iconMatch As Match = re.Match(value)
         If (idx > -1) Then
-            If scope.Success Then
+            If iconMatch.Success Then
                 ' Only the trailing icon and any sign or spaces before it are replaced, and the
                 ' comma stays. "Home, 40N 74W,-5" with icon 3 becomes "Home, 40N 74W,3".
-                Dim x As String = re.Replace(value, icon.ToString())
-                StatusCombo.Items(idx) = x
+                StatusCombo.Items(idx) = re.Replace(value, icon.ToString())
             End If
         Else
             StatusCombo.Items.Add(value + "," + icon.ToString())
