@@ -227,7 +227,7 @@ Public Class Form1
             NotifyIcon1.ShowBalloonTip(5000)
             Me.Cursor = Cursors.WaitCursor
             'this should fail with exception if there is no connection
-            Dim ip As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry("www.google.com")
+            System.Net.Dns.GetHostEntry("www.google.com")
         Catch ex As Exception
             MessageBox.Show("Google Maps not available - no Internet.", "Map Marker (Version " & version & ")", MessageBoxButtons.OK)
             Application.DoEvents()
@@ -270,8 +270,7 @@ Public Class Form1
                                     GC.newShadow = 0
                                     GC.StatusLabelLatLng.Text = "(Icon: " & sValue & ") | Latitude/Longitude: "
                                     GC.StatusLabelLatLng.Image = convertIcon(ivalue)
-                                    ' CInt parses the padded text back, so "  5" gives 5.
-                                    GC.useIcon = CInt(sValue)
+                                    GC.useIcon = ivalue
                                     GC.showIcon = sValue
                                     markerSet = True
                                 Else
